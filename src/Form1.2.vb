@@ -68,10 +68,10 @@ Partial Public Class Form1
         'make sure that GlobalAPIHost is at least 17 characters and ends with .alsalia.example
         'in theory this would prevent the API from not being sent to a bad location
         If GlobalAPIHost.Length >= 17 Then
-            ' ".alsalia.example" is exactly 17 characters, so this compares the whole suffix.
-            ' "api.alsalia.example" passes; "alsalia.example" (16) is rejected above as too
+            ' ".alsalia.example" is exactly 16 characters, so this compares the whole suffix.
+            ' "api.alsalia.example" passes; ".alsalia.example" (16) is rejected above as too
             ' short.
-            If GlobalAPIHost.Substring(GlobalAPIHost.Length - 17) <> ".alsalia.example" Then
+            If GlobalAPIHost.Substring(GlobalAPIHost.Length - 16) <> ".alsalia.example" Then
                 GlobalAPIHost = "api.alsalia.example"
                 LogWriter("LoadGlobalAppSettings API_Host Error: Entry does not end with .alsalia.example")
             End If
@@ -270,11 +270,11 @@ Partial Public Class Form1
         HideMainWindow()
     End Sub
 
-    Private Sub ShowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ShowContextMenuItem.Click
         ToggleMainWindow()
     End Sub
 
-    Private Sub ExitContextMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ExitContextMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExitContextMenuItem.Click
         ExitApplication("Tray Icon")
     End Sub
 
@@ -285,7 +285,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub NotifyIcon1_DoubleClick(sender As Object, e As System.EventArgs)
+    Private Sub NotifyIcon1_DoubleClick(sender As Object, e As System.EventArgs) Handles NotifyIcon1.DoubleClick
         ToggleMainWindow()
     End Sub
 
@@ -580,6 +580,223 @@ Partial Public Class Form1
         AddHandler wc.UploadProgressChanged, AddressOf WebClient_UploadProgressChanged 'for progressbar
         AddHandler wc.UploadFileCompleted, AddressOf WebClient_UploadFileCompleted 'on finish
         wc.UploadFileAsync(New Uri(GlobalAPIProtocol & GlobalAPIHost & GlobalAPIUpload), inFile)  'upload file asynchronously
+    End Sub
+
+    Private Sub WebClient_UploadProgressChanged(sender As Object, e As UploadProgressChangedEventArgs)
+        ProgressBar1.Value = e.ProgressPercentage
+    End Sub
+
+    Private Sub WebClient_UploadFileCompleted(sender As Object, e As UploadFileCompletedEventArgs)
+        Dim tmpResponse As String = ""
+        ProgressBar1.Visible = False
+        If e.Error Is Nothing Then
+            tmpResponse = System.Text.Encoding.UTF8.GetString(e.Result)
+        Else
+            tmpResponse = "0:" & e.Error.Message
+        End If
+        LogWriter("APIUploadZipFile Response: " & tmpResponse)
+        If tmpResponse.StartsWith("1:") Then
+            LastUploadedFileServerURL = tmpResponse.Substring(2).Trim
+            TextBoxUploadCompletedURL.Text = LastUploadedFileServerURL
+            AddToHistory(ActiveAuthenticationUser, "Upload", LastUploadedFileServerURL, "Success")
+            ShowUploadComplete()
+        Else
+            AddToHistory(ActiveAuthenticationUser, "Upload", tmpResponse, "Failed")
+            MsgBox("Upload Failed" & vbCrLf & "Please contact support or try again later.", vbOKOnly + vbCritical)
+            ShowGoBack()
+        End If
+    End Sub
+
+#End Region
+
+#Region "API Functions"
+
+    ''' <summary>
+    ''' Every API reply is a status digit, one separator and a value, such as "1:abc". A call
+    ''' that fails is logged and gives "0:" and the message, so callers can always read the digit.
+    ''' </summary>
+    Private Function APIRequest(ByVal inPath As String, ByVal authtoken As String, Optional ByVal inValues As Specialized.NameValueCollection = Nothing) As String
+        Dim tmpResponse As String = ""
+        Try
+            Using wc As New WebClient
+                wc.Headers.Add(GlobalAPIHeaderToken, authtoken)
+                If inValues Is Nothing Then
+                    tmpResponse = wc.DownloadString(GlobalAPIProtocol & GlobalAPIHost & inPath)
+                Else
+                    tmpResponse = System.Text.Encoding.UTF8.GetString(wc.UploadValues(GlobalAPIProtocol & GlobalAPIHost & inPath, inValues))
+                End If
+            End Using
+        Catch tmpError As Exception
+            LogWriter("APIRequest Error (" & inPath & "): " & tmpError.Message)
+            tmpResponse = "0:" & tmpError.Message
+        End Try
+        If tmpResponse = "" Then
+            tmpResponse = "0:Empty Response"
+        End If
+        APIRequest = tmpResponse
+    End Function
+
+    Private Function APIGetAuth(ByVal username As String, ByVal password As String) As String
+        Dim tmpValues As New Specialized.NameValueCollection
+        tmpValues.Add("username", username)
+        tmpValues.Add("password", password)
+        APIGetAuth = APIRequest(GlobalAPIAuth, "", tmpValues)
+    End Function
+
+    Private Function APIGetAuthenticationStatus(ByVal authtoken As String) As String
+        APIGetAuthenticationStatus = APIRequest(GlobalAPIStatus, authtoken)
+    End Function
+
+    Private Function APIGetStatus() As String
+        APIGetStatus = APIGetAuthenticationStatus(ActiveAuthenticationToken)
+    End Function
+
+    Private Function APIGetInfoOnlySuccessElseBlank(ByVal inKey As String) As String
+        Dim tmpResponse As String = APIRequest(GlobalAPIInfo & Uri.EscapeDataString(inKey), ActiveAuthenticationToken)
+        APIGetInfoOnlySuccessElseBlank = ""
+        If tmpResponse.Substring(0, 1) = "1" Then
+            APIGetInfoOnlySuccessElseBlank = tmpResponse.Substring(2)
+        End If
+    End Function
+
+#End Region
+
+#Region "Check Functions"
+
+    Private Sub CheckConnection()
+        Dim tmpResponse As String = ""
+        LogWriter("Starting CheckConnection")
+        tmpResponse = APIRequest(GlobalAPIPublicIP, ActiveAuthenticationToken)
+        LogWriter("CheckConnection Response: " & tmpResponse)
+        If tmpResponse.Substring(0, 1) = "1" Then
+            LastCheckPublicIPValue = tmpResponse.Substring(2).Trim
+            iconConnection.Image = My.Resources.green
+            LastCheckConnectValue = "green"
+            ToolTip1.SetToolTip(iconConnection, "Ok (" & LastCheckPublicIPValue & ")")
+        Else
+            iconConnection.Image = My.Resources.red
+            LastCheckConnectValue = "red"
+            ToolTip1.SetToolTip(iconConnection, "Cannot reach the Alsalia server.  Please check your internet connection.")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Versions are compared as numbers with Val, so "1.10" counts as older than "1.2".
+    ''' </summary>
+    Private Sub CheckVersion()
+        Dim tmpLatestVersion As String = ""
+        LogWriter("Starting CheckVersion")
+        tmpLatestVersion = APIGetInfoOnlySuccessElseBlank("LatestClientAppVersion")
+        LogWriter("CheckVersion Latest: " & tmpLatestVersion & " Current: " & GlobalAppVersion)
+        If tmpLatestVersion = "" Then
+            iconStatus.Image = My.Resources.red
+            LastCheckVersionValue = "red"
+            ToolTip1.SetToolTip(iconStatus, "Status Response Error")
+        ElseIf Val(GlobalAppVersion) >= Val(tmpLatestVersion) Then
+            iconStatus.Image = My.Resources.green
+            LastCheckVersionValue = "green"
+            ToolTip1.SetToolTip(iconStatus, "Ok")
+        ElseIf GlobalAppAllowUploadWithOldVersions = True Then
+            iconStatus.Image = My.Resources.yellow
+            LastCheckVersionValue = "yellow"
+            ToolTip1.SetToolTip(iconStatus, "A new version is available at " & GlobalAppAlsaliaWebsiteURL)
+        Else
+            iconStatus.Image = My.Resources.red
+            LastCheckVersionValue = "red"
+            ToolTip1.SetToolTip(iconStatus, "This version is too old to upload.  Please update from " & GlobalAppAlsaliaWebsiteURL)
+        End If
+    End Sub
+
+    Private Sub CheckNotices()
+        RichTextBoxMainNotice.Text = APIGetInfoOnlySuccessElseBlank("ClientAppNotice")
+    End Sub
+
+    Private Sub CheckForCriticalUpdate()
+        Dim tmpCriticalVersion As String = APIGetInfoOnlySuccessElseBlank("CriticalClientAppVersion")
+        If tmpCriticalVersion <> "" And Val(tmpCriticalVersion) > Val(GlobalAppVersion) Then
+            LogWriter("CheckForCriticalUpdate Required: " & tmpCriticalVersion)
+            MsgBox("Critical Update Required" & vbCrLf & "This version can no longer be used.  Please download the latest version from " & GlobalAppAlsaliaWebsiteURL, vbOKOnly + vbCritical)
+            ExitApplication("Critical Update")
+        End If
+    End Sub
+
+#End Region
+
+#Region "Screen Functions"
+
+    Private Sub ShowLogin()
+        TabControlBar.SelectedTab = TabPageLogin
+    End Sub
+
+    Private Sub ShowMain()
+        If ActiveAuthenticationToken = "" Then
+            LinkLabelMainLoggedIn.Text = "Please Login"
+        Else
+            LinkLabelMainLoggedIn.Text = ActiveAuthenticationUser
+        End If
+        TabControlBar.SelectedTab = TabPageMain
+    End Sub
+
+    ''' <summary>
+    ''' The home screen: Login while no account is active, else Main.
+    ''' </summary>
+    Private Sub ShowGoBack()
+        If ActiveAuthenticationToken = "" Then
+            ShowLogin()
+        Else
+            ShowMain()
+        End If
+    End Sub
+
+    Private Sub ShowAccounts()
+        TabControlBar.SelectedTab = TabPageAccounts
+    End Sub
+
+    Private Sub ShowHistory()
+        DataGridViewHistory.Rows.Clear()
+        If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\history.txt") = True Then
+            For Each tmpLine As String In System.IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\history.txt")
+                If tmpLine.Split(vbTab).Length = 5 Then
+                    DataGridViewHistory.Rows.Add(tmpLine.Split(vbTab))
+                End If
+            Next
+        End If
+        TabControlBar.SelectedTab = TabPageHistory
+    End Sub
+
+    Private Sub ShowLogs()
+        Dim tmpLogFile As String = My.Application.Info.DirectoryPath & "\logs\" & "log_" & Now().ToString("yyyyMMdd") & ".txt"
+        TextBoxLogFile.Text = ""
+        If System.IO.File.Exists(tmpLogFile) = True Then
+            TextBoxLogFile.Text = System.IO.File.ReadAllText(tmpLogFile)
+        End If
+        TabControlBar.SelectedTab = TabPageLogs
+    End Sub
+
+    Private Sub ShowAbout()
+        TabControlBar.SelectedTab = TabPageAbout
+    End Sub
+
+    Private Sub ShowSupport()
+        TextBoxSupportComputerInfo.Text = "Machine Name: " & Environment.MachineName & vbCrLf &
+            "Operating System: " & Environment.OSVersion.ToString & vbCrLf &
+            "App Version: " & GlobalAppVersion & vbCrLf &
+            "Settings Version: " & GlobalAppSettingsVersion & vbCrLf &
+            "Active User: " & ActiveAuthenticationUser & vbCrLf &
+            "Public IP: " & LastCheckPublicIPValue & vbCrLf &
+            "Connection: " & LastCheckConnectValue & vbCrLf &
+            "Status: " & LastCheckVersionValue & vbCrLf &
+            "Authentication: " & LastCheckAuthenticationValue & vbCrLf &
+            "USB: " & LastCheckUSBValue
+        TabControlBar.SelectedTab = TabPageSupport
+    End Sub
+
+    Private Sub ShowUploading()
+        TabControlBar.SelectedTab = TabPageUploading
+    End Sub
+
+    Private Sub ShowUploadComplete()
+        TabControlBar.SelectedTab = TabPageUploadComplete
     End Sub
 
 #End Region

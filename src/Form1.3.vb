@@ -97,7 +97,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBoxLoginPassword_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxLoginPassword_TextChanged(sender As Object, e As EventArgs) Handles TextBoxLoginPassword.TextChanged
         Dim PasswordContents As String
 
         PasswordContents = TextBoxLoginPassword.Text.Trim
@@ -110,7 +110,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBoxLoginPassword_Enter(sender As Object, e As EventArgs)
+    Private Sub TextBoxLoginPassword_Enter(sender As Object, e As EventArgs) Handles TextBoxLoginPassword.Enter
         ' The hint text is cleared on focus so it is never sent as a password.
         If TextBoxLoginPassword.Text.Trim = "Password" Then
             TextBoxLoginPassword.Text = ""
@@ -118,29 +118,28 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBoxLoginPassword_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxLoginPassword_Leave(sender As Object, e As EventArgs) Handles TextBoxLoginPassword.Leave
         If TextBoxLoginPassword.Text.Trim = "" Then
             TextBoxLoginPassword.Text = "Password"
             TextBoxLoginPassword.PasswordChar = ""
         End If
     End Sub
 
-    Private Sub TextBoxLoginUsername_Enter(sender As Object, e As EventArgs)
+    Private Sub TextBoxLoginUsername_Enter(sender As Object, e As EventArgs) Handles TextBoxLoginUsername.Enter
         If TextBoxLoginUsername.Text.Trim = "Username" Then TextBoxLoginUsername.Text = ""
     End Sub
 
-    Private Sub TextBoxLoginUsername_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxLoginUsername_Leave(sender As Object, e As EventArgs) Handles TextBoxLoginUsername.Leave
         If TextBoxLoginUsername.Text.Trim = "" Then TextBoxLoginUsername.Text = "Username"
     End Sub
 
-    Private Sub ButtonLogin_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonLogin_Click(sender As Object, e As EventArgs) Handles ButtonLogin.Click
         Dim PassedValidations = True
         Dim InputUsername = TextBoxLoginUsername.Text.Trim.ToLower
         Dim InputPassword = TextBoxLoginPassword.Text.Trim
         Dim APIResult As String = ""
 
-        ' The username is already lowercased at this point.
-        If PassedValidations And (InputUsername = "" Or InputUsername = "Username") Then
+        If PassedValidations And (InputUsername = "" Or InputUsername = "username") Then
             MsgBox("Please enter a valid username")
             TextBoxLoginUsername.Select()
             PassedValidations = False
@@ -198,7 +197,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabelLogsViewAll_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelLogsViewAll_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelLogsViewAll.LinkClicked
         Try
             Process.Start("explorer.exe", My.Application.Info.DirectoryPath & "\logs\")
         Catch exception1 As Exception
@@ -209,19 +208,19 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub LinkLabelLogsRefresh_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelLogsRefresh_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelLogsRefresh.LinkClicked
         ShowLogs()
     End Sub
 
-    Private Sub LinkLabelLogsBack_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelLogsBack_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelLogsBack.LinkClicked
         ShowGoBack()
     End Sub
 
-    Private Sub LinkLabelAccountsBack_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelAccountsBack_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelAccountsBack.LinkClicked
         ShowGoBack()
     End Sub
 
-    Private Sub DataGridViewAccounts_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridViewAccounts_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewAccounts.CellClick
         Dim LocalDatagridview = DataGridViewAccounts
         Dim LocalAnswer As DialogResult
 
@@ -414,6 +413,56 @@ Partial Public Class Form1
         End Try
 
         ShowGoBack()
+    End Sub
+
+    Private Sub LinkLabelWebsite_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelWebsite.LinkClicked
+        Try
+            Process.Start(GlobalAppAlsaliaWebsiteURL)
+        Catch exception1 As Exception
+            LogWriter("LinkLabelWebsite_LinkClicked Failure: " & exception1.ToString())
+            Clipboard.SetText(GlobalAppAlsaliaWebsiteURL)
+            MsgBox("There was a problem opening your web browser.  The link has been copied to your clipboard.  Please open your browser and paste the link into the address bar.")
+        End Try
+    End Sub
+
+    Private Sub LinkLabelHistoryBack_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelHistoryBack.LinkClicked
+        ShowGoBack()
+    End Sub
+
+    Private Sub LabelLog_Click(sender As Object, e As EventArgs) Handles LabelLog.Click
+        ShowLogs()
+    End Sub
+
+    Private Sub LoginToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoginToolStripMenuItem.Click
+        ShowLogin()
+    End Sub
+
+    Private Sub UploadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UploadToolStripMenuItem.Click
+        ShowMain()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        ExitApplication("File Menu")
+    End Sub
+
+    Private Sub AccountsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AccountsToolStripMenuItem.Click
+        ShowAccounts()
+    End Sub
+
+    Private Sub HistoryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HistoryToolStripMenuItem.Click
+        ShowHistory()
+    End Sub
+
+    Private Sub LogsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogsToolStripMenuItem.Click
+        ShowLogs()
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        ShowAbout()
+    End Sub
+
+    Private Sub SupportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupportToolStripMenuItem.Click
+        ShowSupport()
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -15,6 +15,7 @@ Partial Public Class Form1
     Dim AllOkToUpload As Boolean = False
     Dim LastUploadedFileServerURL As String = ""
     Dim LastCheckConnectValue As String = ""
+    Dim LastCheckPublicIPValue As String = ""
     Dim LastCheckVersionValue As String = ""
     Dim LastCheckAuthenticationValue As String = ""
     Dim LastCheckUSBValue As String = ""
