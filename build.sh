@@ -1,0 +1,18 @@
+#!/usr/bin/env bash
+# Installs the Debian packages AlnoRex needs under Mono and builds AlnoRex, the Alsalia API
+# stand-in and the tests. Sourced by start.sh and tests/run, it also gives them start_api_stub.
+set -e
+cd "$(dirname "${BASH_SOURCE[0]}")"
+packages="mono-runtime libmono-system-windows-forms4.0-cil libmono-system-io-compression4.0-cil
+  libmono-system-io-compression-filesystem4.0-cil libmono-system-runtime4.0-cil xvfb"
+dpkg -s $packages > /dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $packages; }
+dotnet build tests/AlnoRex.Tests -c Release -nologo -v q
+dotnet build stubs/AlsaliaApi -c Release -nologo -v q
+
+# Starts the stand-in on loopback port $1 in the background, waits until it answers and stops it
+# when the calling script exits.
+start_api_stub() {
+  mono stubs/AlsaliaApi/bin/Release/net48/AlsaliaApi.exe "$1" > stubs/AlsaliaApi/bin/Release/net48/stub.log 2>&1 &
+  trap "kill $! 2> /dev/null" EXIT
+  until (echo > /dev/tcp/127.0.0.1/"$1") 2> /dev/null; do sleep 0.2; done
+}
