@@ -3,10 +3,9 @@
 ' http_proxy, keeping its host name) and answers the default paths of AlnoRex's settings in the
 ' API's reply form: a status digit, ":" and a value. Logins are checked against users.txt
 ' (username|password), info values come from info.txt (key|value), tokens are GUIDs kept in
-' memory, and uploads are saved in the uploads folder beside the program.
+' tokens.txt (token|username), and uploads are saved in the uploads folder beside the program.
 Module Program
 
-    Dim Tokens As New Dictionary(Of String, String)
     Dim DataPath As String = AppDomain.CurrentDomain.BaseDirectory
 
     Sub Main(args As String())
@@ -30,6 +29,7 @@ Module Program
 
     Function Answer(request As HttpListenerRequest) As String
         Dim token As String = If(request.Headers("ALSALIA_TOKEN"), "")
+        Dim tokens As Dictionary(Of String, String) = ReadPairs("tokens.txt")
         Dim urlPath As String = request.Url.AbsolutePath
         Select Case True
             Case urlPath = "/v1/auth/"
@@ -37,13 +37,13 @@ Module Program
                 Dim users As Dictionary(Of String, String) = ReadPairs("users.txt")
                 If form.ContainsKey("username") AndAlso form.ContainsKey("password") AndAlso users.ContainsKey(form("username")) AndAlso users(form("username")) = form("password") Then
                     token = Guid.NewGuid().ToString()
-                    Tokens(token) = form("username")
+                    File.AppendAllText(Path.Combine(DataPath, "tokens.txt"), token & "|" & form("username") & vbCrLf)
                     Return "1:" & token
                 End If
                 Return "2:Invalid Login"
             Case urlPath = "/v1/status/"
                 If token = "" Then Return "2:Not Logged In"
-                If Tokens.ContainsKey(token) Then Return "1:" & Tokens(token)
+                If tokens.ContainsKey(token) Then Return "1:" & tokens(token)
                 Return "3:Login Expired"
             Case urlPath.StartsWith("/v1/info/")
                 Dim info As Dictionary(Of String, String) = ReadPairs("info.txt")
@@ -53,7 +53,7 @@ Module Program
             Case urlPath = "/v1/ip/"
                 Return "1:" & request.RemoteEndPoint.Address.ToString()
             Case urlPath = "/v1/upload/"
-                If Not Tokens.ContainsKey(token) Then Return "3:Login Expired"
+                If Not tokens.ContainsKey(token) Then Return "3:Login Expired"
                 Dim fileName As String = SaveUpload(request)
                 If fileName = "" Then Return "0:No File"
                 Return "1:" & ReadPairs("info.txt")("App_AlsaliaWebsiteURL") & "uploads/" & fileName
@@ -63,6 +63,7 @@ Module Program
 
     Function ReadPairs(fileName As String) As Dictionary(Of String, String)
         Dim pairs As New Dictionary(Of String, String)
+        If Not File.Exists(Path.Combine(DataPath, fileName)) Then Return pairs
         For Each line As String In File.ReadAllLines(Path.Combine(DataPath, fileName))
             Dim parts As String() = line.Split("|"c)
             If parts.Length = 2 Then pairs(parts(0).Trim) = parts(1).Trim
