@@ -4,7 +4,7 @@
 set -e
 cd "$(dirname "${BASH_SOURCE[0]}")"
 packages="mono-runtime libmono-system-windows-forms4.0-cil libmono-system-io-compression4.0-cil
-  libmono-system-io-compression-filesystem4.0-cil libmono-system-runtime4.0-cil xvfb"
+  libmono-system-io-compression-filesystem4.0-cil libmono-system-runtime4.0-cil xvfb xauth"
 dpkg -s $packages > /dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $packages; }
 dotnet build tests/AlnoRex.Tests -c Release -nologo -v q
 dotnet build stubs/AlsaliaApi -c Release -nologo -v q

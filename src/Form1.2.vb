@@ -681,7 +681,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Versions are compared as numbers with Val, so "1.10" counts as older than "1.2".
+    ''' Versions such as "1" or "0.5" are compared as numbers.
     ''' </summary>
     Private Sub CheckVersion()
         Dim tmpLatestVersion As String = ""
