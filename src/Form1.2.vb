@@ -756,8 +756,9 @@ Partial Public Class Form1
         DataGridViewHistory.Rows.Clear()
         If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\history.txt") = True Then
             For Each tmpLine As String In System.IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\history.txt")
-                If tmpLine.Split(vbTab).Length = 5 Then
-                    DataGridViewHistory.Rows.Add(tmpLine.Split(vbTab))
+                Dim tmpFields As String() = tmpLine.Split(vbTab)
+                If tmpFields.Length = 5 Then
+                    DataGridViewHistory.Rows.Add(tmpFields)
                 End If
             Next
         End If
