@@ -13,7 +13,7 @@ Public Class ApiTests
         Assert.That({Field("LastCheckConnectValue"), Field("LastCheckVersionValue"), Field("LastCheckAuthenticationValue")}, [Is].EqualTo({"green", "green", "yellow"}))
         Assert.That(Form.LabelMainOkToUpload.Text, [Is].EqualTo("Not Ready to Upload"))
 
-        File.WriteAllText(Path.Combine(AppDir, "accounts.txt"), String.Join(vbTab, "True", "demo", "Ok", "", "Remove", StubToken("demo", "demo123")))
+        SaveActiveAccount("demo", "demo123")
         StartForm()
         Assert.That(Field("LastCheckAuthenticationValue"), [Is].EqualTo("green"))
         Assert.That(Form.LabelMainOkToUpload.Text, [Is].EqualTo("Ready to Upload"))

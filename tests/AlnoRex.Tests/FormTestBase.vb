@@ -71,6 +71,11 @@ Public MustInherit Class FormTestBase
         Return texts.ToString()
     End Function
 
+    ''' <summary>Writes accounts.txt with the user as the one, active account.</summary>
+    Protected Sub SaveActiveAccount(username As String, password As String)
+        File.WriteAllText(Path.Combine(AppDir, "accounts.txt"), String.Join(vbTab, "True", username, "Ok", "", "Remove", StubToken(username, password)))
+    End Sub
+
     ''' <summary>A token for the user, asked of the stand-in directly.</summary>
     Protected Shared Function StubToken(username As String, password As String) As String
         Using wc As New Net.WebClient

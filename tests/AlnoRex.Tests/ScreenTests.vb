@@ -20,7 +20,7 @@ Public Class ScreenTests
 
     <Test>
     Public Sub SupportShowsMachineAndActiveUser()
-        File.WriteAllText(Path.Combine(AppDir, "accounts.txt"), String.Join(vbTab, "True", "second", "Ok", "", "Remove", StubToken("second", "second123")))
+        SaveActiveAccount("second", "second123")
         StartForm()
         Form.SupportToolStripMenuItem.PerformClick()
         Assert.That(Form.TextBoxSupportComputerInfo.Text, Does.Contain(Environment.MachineName).And.Contain("Active User: second").And.Contain("Public IP: 127.0.0.1"))

@@ -3,17 +3,13 @@ Imports System.Runtime.InteropServices
 Public Class UploadTests
     Inherits FormTestBase
 
-    Private Sub LogIn()
-        File.WriteAllText(Path.Combine(AppDir, "accounts.txt"), String.Join(vbTab, "True", "demo", "Ok", "", "Remove", StubToken("demo", "demo123")))
-    End Sub
-
     <Test>
     Public Sub UploadsFolderAndShowsItsLink()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "vng_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "data"))
         File.WriteAllText(Path.Combine(folder, "submit.edi"), "EDI")
         File.WriteAllText(Path.Combine(folder, "data", "trace.txt"), "trace")
-        LogIn()
+        SaveActiveAccount("demo", "demo123")
         StartForm()
         CallPrivate(Form, "ProcessUploadHandler", folder & "\")
         Dim waited As Integer = 0
