@@ -265,9 +265,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing only hides to the tray; ExitApplication is the real exit.
-        e.Cancel = True 'do not close set to hide
-        HideMainWindow()
+        ' Closing only hides to the tray; ExitApplication is the real exit. A Windows shutdown or
+        ' logoff is let through so it is not held up.
+        If e.CloseReason <> CloseReason.WindowsShutDown Then
+            e.Cancel = True 'do not close set to hide
+            HideMainWindow()
+        End If
     End Sub
 
     Private Sub ShowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ShowContextMenuItem.Click

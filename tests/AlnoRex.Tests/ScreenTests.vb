@@ -37,6 +37,9 @@ Public Class ScreenTests
         Assert.That(Form.IsDisposed, [Is].False)
         Assert.That(Form.ShowInTaskbar, [Is].False)
         Assert.That(Form.ShowContextMenuItem.Text, [Is].EqualTo("Show"))
+        Dim shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+        CallPrivate(Form, "Form1_FormClosing", Form, shutdown)
+        Assert.That(shutdown.Cancel, [Is].False, "a Windows shutdown or logoff is not held up")
     End Sub
 
 End Class
