@@ -56,8 +56,9 @@ Partial Public Class Form1
             If LoopRow.Cells("account_token").Value.ToString.Length = 36 Then
                 ResponseResult = APIGetAuthenticationStatus(LoopRow.Cells("account_token").Value.ToString)
                 LogWriter("APIGetStatus Response for (" & LoopRow.Cells("account_username").Value & "): " & ResponseResult)
-                ' ResponseInt is not reset for each row, so a non-numeric reply keeps the previous
-                ' row's value.
+                ' ResponseInt is reset for each row, so a non-numeric reply shows Unknown, not the
+                ' previous row's status.
+                ResponseInt = 0
                 If IsNumeric(ResponseResult.Substring(0, 1)) Then
                     ResponseInt = CInt(ResponseResult.Substring(0, 1))
                 End If
