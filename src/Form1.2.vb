@@ -327,9 +327,9 @@ Partial Public Class Form1
             Dim USBInfo As New DriveInfo(inPath)
             Dim dirSizeLong As Long = 0
             ' This is used space on the whole drive, not just its files. "/" is floating division
-            ' and the Long assignment rounds, e.g. 150,000,000 bytes gives 143.05, stored as 143
+            ' and the result is rounded up, e.g. 150,000,000 bytes gives 143.05, stored as 144
             ' MB.
-            dirSizeLong = ((USBInfo.TotalSize - USBInfo.TotalFreeSpace) / 1024 / 1024)
+            dirSizeLong = Math.Ceiling((USBInfo.TotalSize - USBInfo.TotalFreeSpace) / 1024 / 1024)
             'find the file
             If System.IO.File.Exists(inPath & "submit.edi") = True Then 'found it
                 If dirSizeLong <= GlobalAppUploadSizeMB Then

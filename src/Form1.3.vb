@@ -317,10 +317,10 @@ Partial Public Class Form1
             If myFiles.Trim.ToLower = "submit.edi" Then
                 myDirInfo = New DirectoryInfo(Path.GetDirectoryName(FileBrowser.FileName))
                 DirectorySizeMB = DirectorySize(myDirInfo, True)
-                ' The byte count is turned into MB and stored in a Long, so it is rounded to the
-                ' nearest whole MB (ties to even). For example, 105,000,000 bytes is 100.14 MB,
-                ' which becomes 100 and passes a 100 MB limit.
-                DirectorySizeMB = DirectorySizeMB / 1024 / 1024
+                ' The byte count is turned into MB and rounded up to a whole MB, so any part of a
+                ' MB over the limit counts. For example, 105,000,000 bytes is 100.14 MB, which
+                ' becomes 101 and fails a 100 MB limit.
+                DirectorySizeMB = Math.Ceiling(DirectorySizeMB / 1024 / 1024)
                 If DirectorySizeMB <= GlobalAppUploadSizeMB Then
                     ' The whole folder holding submit.edi is uploaded. The trailing backslash is
                     ' added here.
@@ -362,8 +362,8 @@ Partial Public Class Form1
             If d.IsReady Then
                 ' This measures the space used on the whole drive, not the size of the submit
                 ' folder. Any other files on the stick count toward the limit. The result is
-                ' rounded to a whole MB.
-                DriveUsedSizeMB = (d.TotalSize - d.TotalFreeSpace) / 1024 / 1024
+                ' rounded up to a whole MB.
+                DriveUsedSizeMB = Math.Ceiling((d.TotalSize - d.TotalFreeSpace) / 1024 / 1024)
                 LogWriter("Found Drive " & d.Name & " Used " & DriveUsedSizeMB & " MB")
                 ' d.Name already ends in a backslash, for example "E:\", so this looks for
                 ' submit.edi in the root.
