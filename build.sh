@@ -10,9 +10,9 @@ dotnet build tests/AlnoRex.Tests -c Release -nologo -v q
 dotnet build stubs/AlsaliaApi -c Release -nologo -v q
 
 # Starts the stand-in on loopback port $1 in the background, waits until it answers and stops it
-# when the calling script exits.
+# with every other background job of the calling script when that script exits.
 start_api_stub() {
   mono stubs/AlsaliaApi/bin/Release/net48/AlsaliaApi.exe "$1" > stubs/AlsaliaApi/bin/Release/net48/stub.log 2>&1 &
-  trap "kill $! 2> /dev/null" EXIT
+  trap 'kill $(jobs -p) 2> /dev/null' EXIT
   until (echo > /dev/tcp/127.0.0.1/"$1") 2> /dev/null; do sleep 0.2; done
 }
