@@ -6,6 +6,5 @@ port=${ALSALIA_PORT:-18765}
 start_api_stub "$port"
 app=src/bin/Release/net48
 [ -f $app/settings.txt ] || echo 'API_Protocol|http://' > $app/settings.txt
-run="mono $app/AlnoRex.exe"
-[ -n "${DISPLAY:-}" ] || run="xvfb-run -a $run"
-MONO_IOMAP=all http_proxy=http://127.0.0.1:$port $run
+[ -n "${DISPLAY:-}" ] || start_xvfb
+MONO_IOMAP=all http_proxy=http://127.0.0.1:$port mono $app/AlnoRex.exe
